@@ -147,7 +147,7 @@ Public Class CriteriaForm
                 MyDocResult = CStr(SearchForm.WorkList.Items.Item(i).Tag)
 
                 'Get the File Name first
-                ix = InStrRev(MyDocResult, "\")
+                ix = InStrRev(MyDocResult, IO.Path.DirectorySeparatorChar)
 
 
                 WorkForm.MyListView.Items.Add(Strings.Right(MyDocResult, (Len(MyDocResult) - ix)))
@@ -292,7 +292,7 @@ Public Class CriteriaForm
                 If LocationList.Items.Item(i) = RetFolder Then
                     DirFound = True
                 End If
-                x = InStrRev(RetFolder, "\")
+                x = InStrRev(RetFolder, IO.Path.DirectorySeparatorChar)
                 ' Nesting conflicts are only checked while recursive search is on. One check is
                 ' against the selected folder's parent, for example "C:\Pics" for "C:\Pics\2010".
                 ' The other is against any entry that starts with the selected path.

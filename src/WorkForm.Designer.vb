@@ -389,6 +389,7 @@ Partial Class WorkForm
         Me.pBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.pBox.TabIndex = 1
         Me.pBox.TabStop = False
+        Me.pBox.WaitOnLoad = True
         Me.MyToolTip.SetToolTip(Me.pBox, "Displays the selected photo from" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "the list below." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Dou" & _
                 "ble-click here to open the photo" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "in your default image viewer." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Sing" & _
                 "le-click to toggle between" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "normal and large view." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & " ")

@@ -53,6 +53,16 @@ Public Class WorkForm
         photo.Dispose()
         ImageRenameButton.Enabled = False
     End Sub
+    ''' <summary>
+    ''' Fills the Audio Track Details boxes labelled Artist, Song and Album from the file's tag.
+    ''' </summary>
+    Private Sub GetIDTag(ByVal AudioPath As String)
+        Using AudioFile As TagLib.File = TagLib.File.Create(AudioPath)
+            Me.DescriptionText.Text = AudioFile.Tag.FirstPerformer
+            Me.ImageSizeText.Text = AudioFile.Tag.Title
+            Me.ExposureDateText.Text = AudioFile.Tag.Album
+        End Using
+    End Sub
     Public Property HideSelection As Boolean
     Private Sub RemoveCheckedFiles(ByVal UserSelection As Integer)
         If AxWindowsMediaPlayer1.Visible = True Then
@@ -116,7 +126,7 @@ Public Class WorkForm
         Dim dFileTime As Date
         Dim FileIconBMap As System.Drawing.Icon
         ' Each path is the folder in SubItems(1) plus the name in Text, so folders are kept with a
-        ' trailing backslash. Clicking the row already shown does not load it again.
+        ' trailing separator. Clicking the row already shown does not load it again.
         If Me.pBox.ImageLocation <> Me.MyListView.SelectedItems(0).SubItems(1).Text + Me.MyListView.SelectedItems(0).Text Then
             ' These strings must match FileTypesBeingSearched exactly. There is no Case Else, so
             ' any other value leaves the details untouched.
@@ -373,9 +383,9 @@ Public Class WorkForm
         End With
 
         If DestinationFolder <> "" Then
-            ' The backslash is added so the folder can be joined to a file name. It is also the
+            ' The folder separator is added so the folder can be joined to a file name. It is also the
             ' form stored back in each moved row.
-            DestinationFolder = DestinationFolder & "\"
+            DestinationFolder = DestinationFolder & IO.Path.DirectorySeparatorChar
             MoveFileForm.Show()
             For i As Integer = 0 To MyListView.Items.Count - 1
                 If MyListView.Items(i).Checked = True Then
@@ -515,7 +525,7 @@ Public Class WorkForm
             End If
         End With
         If DestinationFolder <> "" Then
-            DestinationFolder = DestinationFolder & "\"
+            DestinationFolder = DestinationFolder & IO.Path.DirectorySeparatorChar
             If My.Computer.FileSystem.FileExists(DestinationFolder + Me.FileNameText.Text) = True Then
                 MsgBox("A file with the same name exists in the destination location.", MsgBoxStyle.Information, "Cannot Move File")
             Else
@@ -532,7 +542,7 @@ Public Class WorkForm
 
                     Exit Sub
                 End Try
-                ' The folder keeps its trailing backslash so folder plus name still forms the full
+                ' The folder keeps its trailing separator so folder plus name still forms the full
                 ' path.
                 Me.MyListView.Items(pBox.Tag).SubItems(1).Text = DestinationFolder
                 Me.FileLocationText.Text = DestinationFolder

@@ -1,0 +1,3 @@
+Public Class MoveFileForm
+
+End Class

@@ -1,0 +1,3 @@
+Public Class RemStatus
+
+End Class
