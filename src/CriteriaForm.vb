@@ -201,9 +201,9 @@ Public Class CriteriaForm
             sr = New StreamReader(fs)
             Dim HashResults As String
             EncodedPicBytes = MyEncoder.GetBytes(sr.ReadToEnd)
-            ' The 16 hash bytes are turned into a string with the ASCII encoder. That string
-            ' becomes the WorkList item text that FindDuplicates compares.
-            HashResults = MyEncoder.GetString(CryptoProvider.ComputeHash(EncodedPicBytes))
+            ' The 16 hash bytes are turned into hex text, which sorts between the " " and "z"
+            ' entries. That string becomes the WorkList item text that FindDuplicates compares.
+            HashResults = BitConverter.ToString(CryptoProvider.ComputeHash(EncodedPicBytes))
             sr.Close()
             fs.Close()
             ReturnInfo = HashResults

@@ -18,6 +18,8 @@ Public Class WorkForm
 
         ' Use the ASCIIEncoding class.
         Dim asc As New ASCIIEncoding()
+        Me.DescriptionText.Text = ""
+        Me.ExposureDateText.Text = ""
 
         ' List the properties.
         For j As Integer = 0 To properties.Count - 1
