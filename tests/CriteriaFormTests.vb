@@ -213,6 +213,7 @@ Public Class CriteriaFormTests
                         End With
                     End Sub)
                 Assert.Equal({"Upgrade Information"}, Messages)
+                Assert.True(Main.Enabled)
                 Assert.False(Program.Forms.UpgradeForm.Visible)
                 Assert.False(Program.Forms.UpgradeForm.Label5.Visible)
                 Assert.Equal("Duplicate Photo Finder (Freeware Mode)", Main.Text)

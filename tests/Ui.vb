@@ -12,6 +12,7 @@ Imports System.Threading
 Public Module Ui
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
+    Private ReadOnly DataHome As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
 
     ''' <summary>Runs Body on the thread that owns the forms, with fresh forms and settings.</summary>
     Public Sub Run(ByVal Body As Action)
@@ -50,7 +51,14 @@ Public Module Ui
             .UpgradeNotice = Nothing
             .CriteriaForm = Nothing
         End With
-        ProgramSettings.Default.Reset()
+        ' As at a first start: no saved settings.
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
+        For Each Company As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
+            For Each Saved As String In Directory.GetDirectories(Company, "WindowsApplication1.Tests*")
+                Directory.Delete(Saved, True)
+            Next
+        Next
+        ProgramSettings.Default.Reload()
         ProgramSettings.Default.FirstTime = False
         FolderExcludeArray = Nothing
         CancelSearch = False

@@ -279,6 +279,7 @@ Public Class WorkFormTests
                 Assert.False(Work.MyToolTip.Active)
                 ProgramSettings.Default.Reload()
                 Assert.False(ProgramSettings.Default.ShowTips)
+                Assert.Equal("6000", ProgramSettings.Default.SSizeVal)
 
                 Work.Close()
                 Work = Results()
