@@ -53,9 +53,9 @@ Public Module Ui
         End With
         ' As at a first start: no saved settings.
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataHome)
-        For Each Company As String In Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData))
-            For Each Saved As String In Directory.GetDirectories(Company, "WindowsApplication1.Tests*")
-                Directory.Delete(Saved, True)
+        For Each Company As DirectoryInfo In Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).GetDirectories()
+            For Each Saved As DirectoryInfo In Company.GetDirectories("WindowsApplication1.Tests*")
+                Saved.Delete(True)
             Next
         Next
         ProgramSettings.Default.Reload()
