@@ -195,12 +195,15 @@ Public Class CriteriaForm
         Dim EncodedPicBytes() As Byte
         Dim CryptoProvider As New MD5CryptoServiceProvider
         Dim sr As StreamReader
+        Dim fs As FileStream = Nothing
 
         Try
-            Dim fs As New FileStream(FileLocation, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(FileLocation, FileMode.Open, FileAccess.Read)
             sr = New StreamReader(fs)
             Dim HashResults As String
-            EncodedPicBytes = MyEncoder.GetBytes(sr.ReadToEnd)
+            ' The file's own bytes are hashed, so files that differ only in non-ASCII bytes get
+            ' different hashes.
+            EncodedPicBytes = New BinaryReader(fs).ReadBytes(fs.Length)
             ' The 16 hash bytes are turned into hex text, which sorts between the " " and "z"
             ' entries. That string becomes the WorkList item text that FindDuplicates compares.
             HashResults = BitConverter.ToString(CryptoProvider.ComputeHash(EncodedPicBytes))
@@ -214,6 +217,9 @@ Public Class CriteriaForm
                     & vbNewLine & myerror.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Could Not Open File")
             ' The caller checks for this marker and leaves the file out of WorkList.
             ReturnInfo = ":("
+        Finally
+            ' Closes the file on the error path as well.
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
     End Sub
@@ -222,7 +228,6 @@ Public Class CriteriaForm
     Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddButton.Click
 
         Dim i As Integer
-        Dim x As Integer
 
         Dim DirFound As Boolean
         Dim oFolderBrowserDialog As New System.Windows.Forms.FolderBrowserDialog
@@ -292,19 +297,19 @@ Public Class CriteriaForm
                 If LocationList.Items.Item(i) = RetFolder Then
                     DirFound = True
                 End If
-                x = InStrRev(RetFolder, IO.Path.DirectorySeparatorChar)
                 ' Nesting conflicts are only checked while recursive search is on. One check is
-                ' against the selected folder's parent, for example "C:\Pics" for "C:\Pics\2010".
-                ' The other is against any entry that starts with the selected path.
+                ' against the folders that hold the selected one, for example "C:\Pics" for
+                ' "C:\Pics\2010\May". The other is against the entries inside the selected folder.
+                ' Both compare whole folder names, so "C:\Pics" and "C:\Pics2010" do not conflict.
                 If DoRecursiveSearch = True Then
                     'Check to see if a parent folder is already in the list
-                    If Strings.Left(RetFolder, x - 1) = LocationList.Items.Item(i) Then
+                    If (RetFolder & IO.Path.DirectorySeparatorChar).StartsWith(LocationList.Items.Item(i).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                         DirFound = True
                         SubfolderStop = True
                     End If
 
                     'Check to see if a subfolder is already in the list
-                    If RetFolder = Strings.Left(LocationList.Items.Item(i), Len(RetFolder)) Then
+                    If (LocationList.Items.Item(i) & IO.Path.DirectorySeparatorChar).StartsWith(RetFolder.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                         DirFound = True
                         SubfolderStop = True
 
@@ -655,8 +660,8 @@ Public Class CriteriaForm
                 End If
                 TimeDiff = (Date.Now - TimeStart)
 
-                ' Milliseconds is only the 0–999 part of the span, so a scan of 1.25 s shows 250.
-                SearchForm.ScanSpeed.Text = "Current file scan time: " & Str(TimeDiff.Milliseconds) & " milliseconds."
+                ' The whole span in milliseconds, so a scan of 1.25 s shows 1250.
+                SearchForm.ScanSpeed.Text = "Current file scan time: " & Str(Fix(TimeDiff.TotalMilliseconds)) & " milliseconds."
 
                 SearchForm.myProgress.Value = i
                 SearchForm.myProgress.Refresh()

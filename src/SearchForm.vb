@@ -21,9 +21,11 @@ Public Class SearchForm
     End Sub
 
     Private Sub SearchForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Any caption other than "Results..." keeps the window open and turns the close into a
-        ' cancel request.
-        If ProgressButton.Text <> "Results..." Then
+        ' The program hides this window before it closes it, and that close goes ahead. On the
+        ' shown window, any caption other than "Results..." keeps it open and turns the close into
+        ' a cancel request.
+        If Me.Visible = False Then
+        ElseIf ProgressButton.Text <> "Results..." Then
             e.Cancel = True
             CancelSearch = True
             ProgressButton.Text = "Cancelling..."

@@ -46,9 +46,9 @@ Public Class WorkForm
         If Trim(Me.DescriptionText.Text) = "" Then
             Me.DescriptionText.Text = "(No Description)"
         End If
-        ' The last four characters, for example ".jpg" from "beach.jpg". Rename checks the new
-        ' name against this.
-        Me.FileNameText.Tag = Microsoft.VisualBasic.Right(Me.FileNameText.Text, 4)
+        ' The extension with its dot, for example ".jpg" from "beach.jpg" or ".jpeg" from
+        ' "beach.jpeg". Rename checks the new name against this.
+        Me.FileNameText.Tag = IO.Path.GetExtension(Me.FileNameText.Text)
         Me.ImageSizeText.Text = Str(pBox.Image.Width) + " x" _
             + Str(pBox.Image.Height) + " pixels"
 
@@ -127,6 +127,7 @@ Public Class WorkForm
         On Error Resume Next
         Dim dFileTime As Date
         Dim FileIconBMap As System.Drawing.Icon
+        Dim OldIcon As Image
         ' Each path is the folder in SubItems(1) plus the name in Text, so folders are kept with a
         ' trailing separator. Clicking the row already shown does not load it again.
         If Me.pBox.ImageLocation <> Me.MyListView.SelectedItems(0).SubItems(1).Text + Me.MyListView.SelectedItems(0).Text Then
@@ -167,7 +168,7 @@ Public Class WorkForm
                     GetIDTag(Me.FileLocationText.Text + Me.FileNameText.Text)
                     Me.AxWindowsMediaPlayer1.URL = (Me.FileLocationText.Text + Me.FileNameText.Text)
                     Me.AxWindowsMediaPlayer1.Visible = True
-                    Me.FileNameText.Tag = Microsoft.VisualBasic.Right(Me.FileNameText.Text, 4)
+                    Me.FileNameText.Tag = IO.Path.GetExtension(Me.FileNameText.Text)
                     ImageRenameButton.Enabled = False
                     ' The path is recorded here as well, so a repeated click on the same audio row
                     ' is also skipped.
@@ -188,7 +189,7 @@ Public Class WorkForm
                     Me.Label5.Text = ""
                     Me.AxWindowsMediaPlayer1.URL = (Me.FileLocationText.Text + Me.FileNameText.Text)
                     Me.AxWindowsMediaPlayer1.Visible = True
-                    Me.FileNameText.Tag = Microsoft.VisualBasic.Right(Me.FileNameText.Text, 4)
+                    Me.FileNameText.Tag = IO.Path.GetExtension(Me.FileNameText.Text)
                     ImageRenameButton.Enabled = False
                     Me.pBox.ImageLocation = Me.MyListView.SelectedItems(0).SubItems(1).Text + Me.MyListView.SelectedItems(0).Text
             End Select
@@ -196,7 +197,11 @@ Public Class WorkForm
         ' This runs even when the row did not change, so the icon always matches the path in the
         ' details fields.
         FileIconBMap = Drawing.Icon.ExtractAssociatedIcon(Me.FileLocationText.Text + Me.FileNameText.Text)
+        OldIcon = Me.ArtPic.Image
         Me.ArtPic.Image = FileIconBMap.ToBitmap
+        ' The icon and the picture it replaced are released, so repeated clicks keep no handles.
+        FileIconBMap.Dispose()
+        If OldIcon IsNot Nothing AndAlso Me.ArtPic.Image IsNot OldIcon Then OldIcon.Dispose()
 
         On Error GoTo 0
 
@@ -206,6 +211,7 @@ Public Class WorkForm
         On Error Resume Next
         Dim dFileTime As Date
         Dim FileIconBMap As System.Drawing.Icon
+        Dim OldIcon As Image
         ' Enter reloads the selected row every time; there is no same-file check as in the click
         ' handler.
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
@@ -239,7 +245,7 @@ Public Class WorkForm
                     GetIDTag(Me.FileLocationText.Text + Me.FileNameText.Text)
                     Me.AxWindowsMediaPlayer1.URL = (Me.FileLocationText.Text + Me.FileNameText.Text)
                     Me.AxWindowsMediaPlayer1.Visible = True
-                    Me.FileNameText.Tag = Microsoft.VisualBasic.Right(Me.FileNameText.Text, 4)
+                    Me.FileNameText.Tag = IO.Path.GetExtension(Me.FileNameText.Text)
                     ImageRenameButton.Enabled = False
                 Case "Video Files (3GP, AVI, MOV, MP4, MPEG, MPG, VOB) --Experimental Feature--"
                     Me.TabDetails.Text = "Video File Details"
@@ -256,13 +262,17 @@ Public Class WorkForm
                     Me.Label5.Text = ""
                     Me.AxWindowsMediaPlayer1.URL = (Me.FileLocationText.Text + Me.FileNameText.Text)
                     Me.AxWindowsMediaPlayer1.Visible = True
-                    Me.FileNameText.Tag = Microsoft.VisualBasic.Right(Me.FileNameText.Text, 4)
+                    Me.FileNameText.Tag = IO.Path.GetExtension(Me.FileNameText.Text)
                     ImageRenameButton.Enabled = False
                     Me.pBox.ImageLocation = Me.MyListView.SelectedItems(0).SubItems(1).Text + Me.MyListView.SelectedItems(0).Text
             End Select
         End If
         FileIconBMap = Drawing.Icon.ExtractAssociatedIcon(Me.FileLocationText.Text + Me.FileNameText.Text)
+        OldIcon = Me.ArtPic.Image
         Me.ArtPic.Image = FileIconBMap.ToBitmap
+        ' The icon and the picture it replaced are released, so repeated clicks keep no handles.
+        FileIconBMap.Dispose()
+        If OldIcon IsNot Nothing AndAlso Me.ArtPic.Image IsNot OldIcon Then OldIcon.Dispose()
 
         On Error GoTo 0
     End Sub
@@ -402,8 +412,11 @@ Public Class WorkForm
                             DestinationFolder + MyListView.Items(i).Text, _
                             Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, _
                             Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
-                        ' Only the folder column changes; the file name stays the same.
-                        MyListView.Items(i).SubItems(1).Text = DestinationFolder
+                        ' Only the folder column changes, and only once the file is there; the file
+                        ' name stays the same.
+                        If My.Computer.FileSystem.FileExists(DestinationFolder + MyListView.Items(i).Text) = True Then
+                            MyListView.Items(i).SubItems(1).Text = DestinationFolder
+                        End If
                     End If
                 End If
             Next
@@ -448,8 +461,13 @@ Public Class WorkForm
         Select Case UserSelection
             Case MsgBoxResult.Yes
 
-                ' The preview image is dropped before the file is deleted.
+                ' The preview image is dropped, and the player stopped and hidden, before the file
+                ' is deleted, so neither holds it open.
                 pBox.Image = Nothing
+                If Me.AxWindowsMediaPlayer1.Visible = True Then
+                    Me.AxWindowsMediaPlayer1.Ctlcontrols.stop()
+                    Me.AxWindowsMediaPlayer1.Visible = False
+                End If
                 ' ThrowException turns a cancel in the shell dialog into
                 ' OperationCanceledException. The handler then exits, and the row and details
                 ' stay.
@@ -462,11 +480,6 @@ Public Class WorkForm
                 Catch ex As System.OperationCanceledException
                     Exit Sub
                 End Try
-                ' The player is stopped and hidden before its row is removed.
-                If Me.AxWindowsMediaPlayer1.Visible = True Then
-                    Me.AxWindowsMediaPlayer1.Ctlcontrols.stop()
-                    Me.AxWindowsMediaPlayer1.Visible = False
-                End If
                 ' pBox.Tag holds the row index saved when the row was shown.
                 Me.MyListView.Items(pBox.Tag).Remove()
                 Me.FileNameText.Text = Nothing
@@ -478,6 +491,10 @@ Public Class WorkForm
                 Me.ArtPic.Image = Nothing
             Case MsgBoxResult.No
                 pBox.Image = Nothing
+                If Me.AxWindowsMediaPlayer1.Visible = True Then
+                    Me.AxWindowsMediaPlayer1.Ctlcontrols.stop()
+                    Me.AxWindowsMediaPlayer1.Visible = False
+                End If
                 Try
                     My.Computer.FileSystem.DeleteFile( _
                         Me.FileLocationText.Text + Me.FileNameText.Text, _
@@ -489,10 +506,6 @@ Public Class WorkForm
                     Exit Sub
 
                 End Try
-                If Me.AxWindowsMediaPlayer1.Visible = True Then
-                    Me.AxWindowsMediaPlayer1.Ctlcontrols.stop()
-                    Me.AxWindowsMediaPlayer1.Visible = False
-                End If
                 Me.MyListView.Items(pBox.Tag).Remove()
                 Me.MyListView.Focus()
                 Me.FileNameText.Text = Nothing
@@ -582,9 +595,10 @@ Public Class WorkForm
             ' no message is shown.
             If My.Computer.FileSystem.FileExists((Me.FileLocationText.Text + Trim(Me.FileNameText.Text))) = False Then
                 ' RenameFile takes the new name without a folder. The old name comes from the Tag
-                ' set when the row was shown.
+                ' set when the row was shown or by the last rename.
                 My.Computer.FileSystem.RenameFile((Me.FileLocationText.Text + Me.FileLocationText.Tag), (Trim(Me.FileNameText.Text)))
-                Me.MyListView.Items(pBox.Tag).SubItems(0).Text = Me.FileNameText.Text
+                Me.MyListView.Items(pBox.Tag).SubItems(0).Text = Trim(Me.FileNameText.Text)
+                Me.FileLocationText.Tag = Trim(Me.FileNameText.Text)
                 Me.MyListView.Focus()
 
             End If

@@ -31,6 +31,13 @@ Public Class CriteriaFormTests
                 Dim Messages As List(Of String) = Answering(AddressOf Main.AddButton.PerformClick, Pick(Path.Combine(Folder, "child")), Press("OK"))
                 Assert.StartsWith("Oops.: The search location you selected conflicts", Messages(1))
                 Assert.Equal({Folder}, Main.LocationList.Items.Cast(Of String))
+                Messages = Answering(AddressOf Main.AddButton.PerformClick, Pick(Directory.CreateDirectory(Path.Combine(Folder, "child", "deeper")).FullName), Press("OK"))
+                Assert.StartsWith("Oops.", Messages(1))
+
+                ' A folder whose name begins the listed one's is its sibling, not its parent.
+                Dim Sibling As String = Directory.CreateDirectory(Folder.Remove(Folder.Length - 1)).FullName
+                Assert.Single(Answering(AddressOf Main.AddButton.PerformClick, Pick(Sibling)))
+                Assert.Equal({Folder, Sibling}, Main.LocationList.Items.Cast(Of String))
             End Sub)
     End Sub
 
@@ -172,8 +179,9 @@ Public Class CriteriaFormTests
     Public Sub J8_SearchWithoutDuplicatesSaysSoAndShowsTheMainWindow()
         Run(Sub()
                 Dim Folder As String = NewFolder()
-                Photo(Path.Combine(Folder, "one.jpg"), 1)
-                Photo(Path.Combine(Folder, "two.jpg"), 2)
+                ' Equal sizes, so both are hashed; they differ only in bytes above 127.
+                File.WriteAllBytes(Path.Combine(Folder, "one.jpg"), Enumerable.Repeat(CByte(200), 7000).ToArray())
+                File.WriteAllBytes(Path.Combine(Folder, "two.jpg"), Enumerable.Repeat(CByte(201), 7000).ToArray())
                 Add(Folder)
                 Assert.Equal({"No Duplicates: No duplicate photos found"}, Search(Press("OK")))
                 Assert.True(Program.Forms.CriteriaForm.Visible)

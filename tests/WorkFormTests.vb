@@ -173,6 +173,7 @@ Public Class WorkFormTests
     Public Sub J18_RenameKeepsTheExtension()
         Run(Sub()
                 Dim Folder As String = SearchFolder()
+                File.Copy(Path.Combine(Folder, "a.jpg"), Path.Combine(Folder, "d.jpeg"))
                 Dim Work As WorkForm = Results()
                 ClickRow("b.jpg")
                 Raise(Work.FileNameText, "OnKeyPress", New KeyPressEventArgs("x"c))
@@ -186,6 +187,18 @@ Public Class WorkFormTests
                 Assert.True(File.Exists(Path.Combine(Folder, "renamed.jpg")))
                 Assert.False(File.Exists(Path.Combine(Folder, "b.jpg")))
                 Assert.Contains("renamed.jpg", Names())
+
+                ' Renamed again without clicking the row first.
+                Work.FileNameText.Text = "again.jpg"
+                Work.ImageRenameButton.PerformClick()
+                Assert.True(File.Exists(Path.Combine(Folder, "again.jpg")))
+                Assert.Contains("again.jpg", Names())
+
+                ClickRow("d.jpeg")
+                Raise(Work.FileNameText, "OnKeyPress", New KeyPressEventArgs("x"c))
+                Work.FileNameText.Text = "e"
+                Assert.Empty(Answering(AddressOf Work.ImageRenameButton.PerformClick))
+                Assert.True(File.Exists(Path.Combine(Folder, "e.jpeg")))
             End Sub)
     End Sub
 
