@@ -5,7 +5,7 @@ Public Class CriteriaForm
     ''' <summary>
     ''' Reports whether the entry at LIndex has the same size text as the entry directly above or
     ''' below it. LIndex must be between 1 and Count - 2, because both neighbours are read. The
-    ''' "0*NULL" and "z*NULL" entries added in SearchForm button code keep index 1 and the last real
+    ''' "0*NULL" and "z*NULL" entries added in SearchButton_Click keep index 1 and the last real
     ''' index in range. Equal sizes are found only when they sit next to each other in list order.
     ''' </summary>
     Public Function DupFileSize(ByVal LIndex As Integer) As Boolean
@@ -43,14 +43,14 @@ Public Class CriteriaForm
     ''' takes 14 - 6 = 8 characters, giving "C:\a.jpg". With no asterisk the whole entry comes back.
     ''' </summary>
     Public Function MyParser(ByVal ListEntry As String) As String
-        Dim NumberOfDupFiles As Integer
-        Dim TheFileSizeInBytes As String
+        Dim AsteriskPosition As Integer
+        Dim FilePath As String
 
         'Get rid of the asterick and text to the left of the asterick:
-        NumberOfDupFiles = InStr(ListEntry, "*")
-        TheFileSizeInBytes = Strings.Right(ListEntry, Len(ListEntry) - NumberOfDupFiles)
+        AsteriskPosition = InStr(ListEntry, "*")
+        FilePath = Strings.Right(ListEntry, Len(ListEntry) - AsteriskPosition)
 
-        Return TheFileSizeInBytes
+        Return FilePath
 
     End Function
     ''' <summary>
@@ -191,23 +191,19 @@ Public Class CriteriaForm
     Private Sub ScanPicture(ByVal FileLocation As String, ByRef ReturnInfo As String)
         ' Puts an MD5 of the file's contents, as text, into ReturnInfo. On any failure it shows a
         ' message for that file and returns ":(" instead.
-        Dim MyEncoder As New System.Text.ASCIIEncoding()
-        Dim EncodedPicBytes() As Byte
+        Dim FileBytes() As Byte
         Dim CryptoProvider As New MD5CryptoServiceProvider
-        Dim sr As StreamReader
         Dim fs As FileStream = Nothing
 
         Try
             fs = New FileStream(FileLocation, FileMode.Open, FileAccess.Read)
-            sr = New StreamReader(fs)
             Dim HashResults As String
             ' The file's own bytes are hashed, so files that differ only in non-ASCII bytes get
             ' different hashes.
-            EncodedPicBytes = New BinaryReader(fs).ReadBytes(fs.Length)
+            FileBytes = New BinaryReader(fs).ReadBytes(fs.Length)
             ' The 16 hash bytes are turned into hex text, which sorts between the " " and "z"
             ' entries. That string becomes the WorkList item text that FindDuplicates compares.
-            HashResults = BitConverter.ToString(CryptoProvider.ComputeHash(EncodedPicBytes))
-            sr.Close()
+            HashResults = BitConverter.ToString(CryptoProvider.ComputeHash(FileBytes))
             fs.Close()
             ReturnInfo = HashResults
             ' Lets pending clicks run between files, so a Cancel press can set CancelSearch.
@@ -345,9 +341,9 @@ Public Class CriteriaForm
     End Sub
     Private Sub SearchButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchButton.Click
         Dim i As Integer
-        Dim FirstSearch As Boolean
+        Dim DuplicatesFound As Boolean
+        Dim CurrentFile As String
         Dim CurrentHash As String
-        Dim MyDocResult As String
         Dim TimeStart As DateTime
         Dim TimeDiff As TimeSpan
         Dim G1 As Integer
@@ -635,10 +631,8 @@ Public Class CriteriaForm
                 End If
 
                 'Take the text to the right of the asterisk in the listbox item
-                CurrentHash = MyParser(SearchForm.ListBox1.Items.Item(i))
-                ' CurrentHash holds the file path taken from the entry. ScanPicture opens that
-                ' path and it becomes the WorkList Tag.
-                MyDocResult = ""
+                CurrentFile = MyParser(SearchForm.ListBox1.Items.Item(i))
+                CurrentHash = ""
                 TimeStart = Date.Now
                 SearchForm.TimeR.Text = "Scanning file: " & Str(i) & " of" & Str(SearchForm.ListBox1.Items.Count - 2) & "."
                 'Jump to next item in list if the file size(just 1) does not exist
@@ -648,13 +642,13 @@ Public Class CriteriaForm
                 If DupFileSize(i) = True Then
                     ' Only files whose size text matches a neighbour's are hashed. All other files
                     ' are skipped without being opened.
-                    ScanPicture(CurrentHash, MyDocResult)
-                    'Add the file location to the listbox = MyDocResult
+                    ScanPicture(CurrentFile, CurrentHash)
+                    'Add the file location to the listbox = CurrentHash
                     'The actual file path is available as the TAG property for the item. 
-                    If MyDocResult <> ":(" Then 'Good no error
+                    If CurrentHash <> ":(" Then 'Good no error
                         ' The item text is the hash, which FindDuplicates compares, and Tag is the
                         ' path it reads back.
-                        SearchForm.WorkList.Items.Add(MyDocResult).Tag = CurrentHash
+                        SearchForm.WorkList.Items.Add(CurrentHash).Tag = CurrentFile
                     End If
 
                 End If
@@ -692,10 +686,10 @@ Public Class CriteriaForm
         Application.DoEvents()
         Application.DoEvents()
         Application.DoEvents()
-        FirstSearch = False
-        ' FirstSearch is passed by reference and comes back True only if FindDuplicates added a
+        DuplicatesFound = False
+        ' DuplicatesFound is passed by reference and comes back True only if FindDuplicates added a
         ' row.
-        FindDuplicates(FirstSearch)
+        FindDuplicates(DuplicatesFound)
         Application.DoEvents()
         Me.Refresh()
 
@@ -705,7 +699,7 @@ Public Class CriteriaForm
         WorkForm.MyListView.Refresh()
         ' After a full hashing pass Value equals Maximum, because both are Count - 2.
         If SearchForm.myProgress.Value = SearchForm.myProgress.Maximum Then
-            If FirstSearch = True Then
+            If DuplicatesFound = True Then
                 SearchForm.ScanSpeed.Text = ""
                 SearchForm.TimeR.Text = ""
                 SearchForm.StatusLabel.Text = "Click on the button to view results."
