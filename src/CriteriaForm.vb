@@ -94,12 +94,9 @@ Public Class CriteriaForm
         Dim groupcolor As Color
         groupcolor = Color.White
 
-        Dim DupFileFound As Boolean
-        DupFileFound = False
-
         Dim GroupCounter As Integer
         GroupCounter = 0
-        Dim MyDocResult As String
+        Dim FilePath As String
         Dim MyLenVal As Long
         Dim i As Integer
         Dim ix As Integer
@@ -144,16 +141,16 @@ Public Class CriteriaForm
 
 
                 'Get the File Path via the TAG property
-                MyDocResult = CStr(SearchForm.WorkList.Items.Item(i).Tag)
+                FilePath = CStr(SearchForm.WorkList.Items.Item(i).Tag)
 
                 'Get the File Name first
-                ix = InStrRev(MyDocResult, IO.Path.DirectorySeparatorChar)
+                ix = InStrRev(FilePath, IO.Path.DirectorySeparatorChar)
 
 
-                WorkForm.MyListView.Items.Add(Strings.Right(MyDocResult, (Len(MyDocResult) - ix)))
+                WorkForm.MyListView.Items.Add(Strings.Right(FilePath, (Len(FilePath) - ix)))
                 ' Rows are addressed by NumberOfFiles, which starts at 0. MyListView must be empty
                 ' when this runs, or subitems land on older rows.
-                WorkForm.MyListView.Items(NumberOfFiles).SubItems.Add(Strings.Left(MyDocResult, ix))
+                WorkForm.MyListView.Items(NumberOfFiles).SubItems.Add(Strings.Left(FilePath, ix))
 
                 ' The group number is kept in Tag, separate from the colour, because colours
                 ' repeat.
@@ -161,7 +158,7 @@ Public Class CriteriaForm
 
 
                 'Let's get the file size for the current file
-                MyLenVal = FileLen(MyDocResult)
+                MyLenVal = FileLen(FilePath)
                 ' This keeps the raw byte count. SearchButton_Click zeroes it before each search
                 ' and turns it into KB or MB afterwards.
                 FileLenTotal = FileLenTotal + MyLenVal
