@@ -48,7 +48,7 @@ Public Class SearchForm
 
         'if they click it during a scan it cancels the scan
         If ProgressButton.Text = "Cancel" Then
-            Dim result As Integer = CInt(MsgBox("Are you sure you want to cancel the search?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Cancel Search"))
+            Dim result As Integer = MsgBox("Are you sure you want to cancel the search?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Cancel Search")
             If (result = vbYes) Then
                 ' Disabling matters because "Cancelling..." would otherwise send a click into the
                 ' results branch.

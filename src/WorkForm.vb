@@ -74,9 +74,9 @@ Public Class WorkForm
         RemStatus.Show()
         For i As Integer = 0 To MyListView.Items.Count - 1
             If MyListView.Items(i).Checked = True Then
-                ' 6 is MsgBoxResult.Yes and sends the files to the Recycle Bin. Any other value
-                ' deletes them permanently, so callers must pass only Yes or No.
-                If UserSelection = 6 Then
+                ' Yes sends the files to the Recycle Bin. Any other value deletes them
+                ' permanently, so callers must pass only Yes or No.
+                If UserSelection = MsgBoxResult.Yes Then
                     RemStatus.StatusLabel.Text = MyListView.Items(i).SubItems(1).Text + MyListView.Items(i).Text
                     If My.Computer.FileSystem.FileExists(MyListView.Items(i).SubItems(1).Text + MyListView.Items(i).Text) = True Then
                         My.Computer.FileSystem.DeleteFile( _
@@ -113,9 +113,9 @@ Public Class WorkForm
 
         ' Rows are removed only after every file has been handled, so the index loop above always
         ' reads a full list. Checked rows are removed even when their file could not be found.
-        For Each MyItems As ListViewItem In MyListView.Items
-            If MyItems.Checked = True Then
-                MyItems.Remove()
+        For Each MyItem As ListViewItem In MyListView.Items
+            If MyItem.Checked = True Then
+                MyItem.Remove()
             End If
         Next
         RemStatus.Close()
@@ -126,7 +126,7 @@ Public Class WorkForm
         ' image cannot be read. The details can then be left partly filled.
         On Error Resume Next
         Dim dFileTime As Date
-        Dim FileIconBMap As System.Drawing.Icon
+        Dim FileIcon As System.Drawing.Icon
         Dim OldIcon As Image
         ' Each path is the folder in SubItems(1) plus the name in Text, so folders are kept with a
         ' trailing separator. Clicking the row already shown does not load it again.
@@ -196,11 +196,11 @@ Public Class WorkForm
         End If
         ' This runs even when the row did not change, so the icon always matches the path in the
         ' details fields.
-        FileIconBMap = Drawing.Icon.ExtractAssociatedIcon(Me.FileLocationText.Text + Me.FileNameText.Text)
+        FileIcon = Drawing.Icon.ExtractAssociatedIcon(Me.FileLocationText.Text + Me.FileNameText.Text)
         OldIcon = Me.ArtPic.Image
-        Me.ArtPic.Image = FileIconBMap.ToBitmap
+        Me.ArtPic.Image = FileIcon.ToBitmap
         ' The icon and the picture it replaced are released, so repeated clicks keep no handles.
-        FileIconBMap.Dispose()
+        FileIcon.Dispose()
         If OldIcon IsNot Nothing AndAlso Me.ArtPic.Image IsNot OldIcon Then OldIcon.Dispose()
 
         On Error GoTo 0
@@ -210,7 +210,7 @@ Public Class WorkForm
     Private Sub MyListView_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyListView.KeyPress
         On Error Resume Next
         Dim dFileTime As Date
-        Dim FileIconBMap As System.Drawing.Icon
+        Dim FileIcon As System.Drawing.Icon
         Dim OldIcon As Image
         ' Enter reloads the selected row every time; there is no same-file check as in the click
         ' handler.
@@ -267,11 +267,11 @@ Public Class WorkForm
                     Me.pBox.ImageLocation = Me.MyListView.SelectedItems(0).SubItems(1).Text + Me.MyListView.SelectedItems(0).Text
             End Select
         End If
-        FileIconBMap = Drawing.Icon.ExtractAssociatedIcon(Me.FileLocationText.Text + Me.FileNameText.Text)
+        FileIcon = Drawing.Icon.ExtractAssociatedIcon(Me.FileLocationText.Text + Me.FileNameText.Text)
         OldIcon = Me.ArtPic.Image
-        Me.ArtPic.Image = FileIconBMap.ToBitmap
+        Me.ArtPic.Image = FileIcon.ToBitmap
         ' The icon and the picture it replaced are released, so repeated clicks keep no handles.
-        FileIconBMap.Dispose()
+        FileIcon.Dispose()
         If OldIcon IsNot Nothing AndAlso Me.ArtPic.Image IsNot OldIcon Then OldIcon.Dispose()
 
         On Error GoTo 0
@@ -322,10 +322,8 @@ Public Class WorkForm
             Exit Sub
         End If
 
-        ' OkCancel (1) Or AbortRetryIgnore (2) gives style 3, which is YesNoCancel, so the box
-        ' shows Yes, No and Cancel. Yes returns 6 and No returns 7; Cancel matches no case and
-        ' nothing is deleted.
-        Dim UserResponse As Integer = MsgBox("Send the selected photo files to the Recycle Bin? If you select NO, they will be permanently deleted.", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "Delete Photos")
+        ' Cancel matches no case and nothing is deleted.
+        Dim UserResponse As Integer = MsgBox("Send the selected photo files to the Recycle Bin? If you select NO, they will be permanently deleted.", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "Delete Photos")
 
         Select Case UserResponse
             Case MsgBoxResult.Yes
@@ -379,11 +377,11 @@ Public Class WorkForm
             Exit Sub
         End If
 
-        Dim DestFolderPath As New FolderBrowserDialog
+        Dim DestFolderDialog As New FolderBrowserDialog
         Dim DestinationFolder As String = ""
         Dim DiagResult As Integer
 
-        With DestFolderPath
+        With DestFolderDialog
             .RootFolder = Environment.SpecialFolder.Desktop
             .SelectedPath = My.Computer.FileSystem.SpecialDirectories.MyPictures
             .Description = "Select a new location for the photos you've checked."
@@ -429,18 +427,18 @@ Public Class WorkForm
         If scannedLocSelection < 0 Then
             Exit Sub
         End If
-        Dim AppPath As String = scannedLoc.Items(scannedLocSelection)
+        Dim FolderPath As String = scannedLoc.Items(scannedLocSelection)
 
         If Len(scannedLoc.Items(scannedLocSelection)) > 9 Then
             ' "[Excluded]" is 10 characters and is removed before the folder is opened, for
             ' example "[Excluded]D:\Pics" becomes "D:\Pics". The length check above ensures there
             ' are at least 10 characters.
             If Microsoft.VisualBasic.Left(scannedLoc.Items(scannedLocSelection), 10) = "[Excluded]" Then
-                AppPath = scannedLoc.Items(scannedLocSelection)
-                AppPath = Microsoft.VisualBasic.Right(AppPath, Len(AppPath) - 10)
+                FolderPath = scannedLoc.Items(scannedLocSelection)
+                FolderPath = Microsoft.VisualBasic.Right(FolderPath, Len(FolderPath) - 10)
             End If
         End If
-        Process.Start("explorer.exe", AppPath)
+        Process.Start("explorer.exe", FolderPath)
     End Sub
 
     Private Sub scannedLoc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles scannedLoc.SelectedIndexChanged
@@ -450,8 +448,7 @@ Public Class WorkForm
         Dim UserSelection As Integer
 
         If My.Computer.FileSystem.FileExists(Me.FileLocationText.Text + Me.FileNameText.Text) = True Then
-            ' Same style arithmetic as the Delete All button: 1 Or 2 = 3 gives Yes, No and Cancel.
-            UserSelection = MsgBox("Send this photo to the Recycle Bin? If you select NO, it will be permanently deleted.", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "Delete Photo")
+            UserSelection = MsgBox("Send this photo to the Recycle Bin? If you select NO, it will be permanently deleted.", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "Delete Photo")
         Else
             MsgBox("Could not locate this image file:" + Chr(13) + Me.FileLocationText.Text + Me.FileNameText.Text, MsgBoxStyle.Information, "Delete Image File")
         End If
@@ -518,7 +515,7 @@ Public Class WorkForm
     End Sub
     Private Sub ImageMoveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageMoveButton.Click
 
-        Dim DestFolderPath As New FolderBrowserDialog
+        Dim DestFolderDialog As New FolderBrowserDialog
         If My.Computer.FileSystem.FileExists(Me.FileLocationText.Text + Me.FileNameText.Text) = False Then
             ' Checked before the folder dialog, so the user is not asked for a folder when the
             ' file is already gone.
@@ -529,7 +526,7 @@ Public Class WorkForm
         Dim DestinationFolder As String = ""
         Dim DiagResult As Integer
 
-        With DestFolderPath
+        With DestFolderDialog
             .RootFolder = Environment.SpecialFolder.Desktop
             .SelectedPath = My.Computer.FileSystem.SpecialDirectories.MyPictures
             .Description = "Select a new location for this photo."
@@ -652,7 +649,7 @@ Public Class WorkForm
     End Sub
     Private Sub SmartCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SmartCheck.Click
 
-        Dim intCrtAmt As Integer = 0
+        Dim CurrentGroup As Integer = 0
 
         ' The Tag starts as Nothing, which compares equal to False, so the first click turns the
         ' smart check on. Each later click turns it off or back on.
@@ -669,11 +666,11 @@ Public Class WorkForm
                     ' by one from 1. The first row of each group stays unchecked and moves the
                     ' counter on; the rest are checked. For example, Tags 1,1,2,2,2 give
                     ' unchecked, checked, unchecked, checked, checked.
-                    If MyListView.Items(i).Tag = intCrtAmt Then
+                    If MyListView.Items(i).Tag = CurrentGroup Then
                         MyListView.Items(i).Checked = True
                     Else
                         MyListView.Items(i).Checked = False
-                        intCrtAmt = intCrtAmt + 1
+                        CurrentGroup = CurrentGroup + 1
                     End If
                 Else
                     MyListView.Items(i).Checked = False
